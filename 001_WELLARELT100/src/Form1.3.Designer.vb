@@ -1,0 +1,64 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BS_set_4 As System.Windows.Forms.ComboBox
+    Friend WithEvents BS_set_9 As System.Windows.Forms.ComboBox
+    Friend WithEvents BS_set_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents BS_set_8 As System.Windows.Forms.ComboBox
+    Friend WithEvents BS_set_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents BS_set_7 As System.Windows.Forms.ComboBox
+    Friend WithEvents BS_set_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents BS_No_12 As System.Windows.Forms.Label
+    Friend WithEvents BS_No_6 As System.Windows.Forms.Label
+    Friend WithEvents BS_No_10 As System.Windows.Forms.Label
+    Friend WithEvents BS_No_4 As System.Windows.Forms.Label
+    Friend WithEvents BS_No_8 As System.Windows.Forms.Label
+    Friend WithEvents BS_No_2 As System.Windows.Forms.Label
+    Friend WithEvents BS_No_11 As System.Windows.Forms.Label
+    Friend WithEvents BS_No_5 As System.Windows.Forms.Label
+    Friend WithEvents BS_No_9 As System.Windows.Forms.Label
+    Friend WithEvents BS_No_3 As System.Windows.Forms.Label
+    Friend WithEvents BS_No_7 As System.Windows.Forms.Label
+    Friend WithEvents BS_No_1 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Button12 As System.Windows.Forms.Button
+    Friend WithEvents Oto As System.Windows.Forms.CheckBox
+    Friend WithEvents Syokika As System.Windows.Forms.Button
+    Friend WithEvents DL_Button As System.Windows.Forms.Button
+    Friend WithEvents Ch_set_12 As System.Windows.Forms.ComboBox
+    Friend WithEvents Ch_set_6 As System.Windows.Forms.ComboBox
+    Friend WithEvents Ch_set_11 As System.Windows.Forms.ComboBox
+    Friend WithEvents Ch_set_5 As System.Windows.Forms.ComboBox
+    Friend WithEvents Ch_set_10 As System.Windows.Forms.ComboBox
+    Friend WithEvents Ch_set_4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Ch_set_9 As System.Windows.Forms.ComboBox
+    Friend WithEvents Ch_set_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Ch_set_8 As System.Windows.Forms.ComboBox
+    Friend WithEvents Ch_set_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Ch_set_7 As System.Windows.Forms.ComboBox
+    Friend WithEvents Ch_set_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Ch_No_12 As System.Windows.Forms.Label
+    Friend WithEvents Ch_No_6 As System.Windows.Forms.Label
+    Friend WithEvents Ch_No_10 As System.Windows.Forms.Label
+    Friend WithEvents Ch_No_4 As System.Windows.Forms.Label
+    Friend WithEvents Ch_No_8 As System.Windows.Forms.Label
+    Friend WithEvents Ch_No_2 As System.Windows.Forms.Label
+    Friend WithEvents Ch_No_11 As System.Windows.Forms.Label
+    Friend WithEvents Ch_No_5 As System.Windows.Forms.Label
+    Friend WithEvents Ch_No_9 As System.Windows.Forms.Label
+    Friend WithEvents Ch_No_3 As System.Windows.Forms.Label
+    Friend WithEvents Ch_No_7 As System.Windows.Forms.Label
+    Friend WithEvents Ch_No_1 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents GaibuMei As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,66 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents DGrid_kou As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewComboBoxColumn3 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents DataGridViewComboBoxColumn4 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents DGrid_tei As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewComboBoxColumn1 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents DataGridViewComboBoxColumn2 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents DGrid_hyo As System.Windows.Forms.DataGridView
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents iepg_auto As System.Windows.Forms.CheckBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents roc As System.Windows.Forms.CheckBox
+    Friend WithEvents ListBox2 As System.Windows.Forms.ListBox
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents BanData As System.Windows.Forms.ListBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Kisyu As System.Windows.Forms.ComboBox
+    Friend WithEvents Bs As System.Windows.Forms.Button
+    Friend WithEvents P_Off As System.Windows.Forms.Button
+    Friend WithEvents Ti As System.Windows.Forms.Button
+    Friend WithEvents CH_R_12 As System.Windows.Forms.Button
+    Friend WithEvents P_On As System.Windows.Forms.Button
+    Friend WithEvents CH_R_9 As System.Windows.Forms.Button
+    Friend WithEvents CH_R_1 As System.Windows.Forms.Button
+    Friend WithEvents CH_R_6 As System.Windows.Forms.Button
+    Friend WithEvents CH_R_4 As System.Windows.Forms.Button
+    Friend WithEvents CH_R_3 As System.Windows.Forms.Button
+    Friend WithEvents CH_R_7 As System.Windows.Forms.Button
+    Friend WithEvents CH_R_11 As System.Windows.Forms.Button
+    Friend WithEvents CH_R_10 As System.Windows.Forms.Button
+    Friend WithEvents CH_R_8 As System.Windows.Forms.Button
+    Friend WithEvents CH_R_2 As System.Windows.Forms.Button
+    Friend WithEvents CH_R_5 As System.Windows.Forms.Button
+    Friend WithEvents Ken_set1 As System.Windows.Forms.ComboBox
+    Friend WithEvents AutoDL As System.Windows.Forms.CheckBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Ken_set2 As System.Windows.Forms.ComboBox
+    Friend WithEvents DL_Time As System.Windows.Forms.ComboBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Button13 As System.Windows.Forms.Button
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Button14 As System.Windows.Forms.Button
+    Friend WithEvents Serch_Box As System.Windows.Forms.ComboBox
+    Friend WithEvents Serch_Btn As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TimeUD As System.Windows.Forms.NumericUpDown
+    Friend WithEvents setu As System.Windows.Forms.TextBox
+    Friend WithEvents 低画質モードでiEPG予約する As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 標準画質モードでiEPG予約する As System.Windows.Forms.ToolStripMenuItem
+
+End Class
