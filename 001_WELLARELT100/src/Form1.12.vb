@@ -95,8 +95,7 @@ Partial Public Class Form1
             Dim sr As StreamReader = New StreamReader(SetFile1, System.Text.Encoding.GetEncoding(65001)) 'UTF-8
             Do While sr.Peek() > -1
                 sLine = sr.ReadLine()
-                sJan = Split(sLine, "]:")(0)
-                Select Case sJan
+                Select Case Split(sLine, "]:")(0)
                     Case "[機種"
                         Kisyu.Text = Split(sLine, "]:")(1)
                     Case "[外部入力名"
@@ -104,7 +103,7 @@ Partial Public Class Form1
                     Case "[フィルター.日"
                         Combo_Hi.Text = Split(sLine, "]:")(1)
                     Case "[フィルター.ジャンル"
-                        Combo_jan.Text = Split(sLine, "]:")(1)
+                        sJan = Split(sLine, "]:")(1)
                     Case "[ffmpegパス"
                         TextBox4.Text = Split(sLine, "]:")(1)
                     Case "[録画保存フォルダ"

@@ -82,5 +82,7 @@ Partial Public Class Form1
     Public Declare Function HVTT100_SetChannel Lib "HVTT100.dll" (ByVal iNumber As Integer, ByVal iChannel As Integer) As Integer
     '--ＢＳ、ＴＩ用--
     Public Declare Function HVTBT200_SetChannel Lib "HVTBT200.dll" (ByVal iNumber As Integer, ByVal iChannel As Integer) As Integer
+    '--USB赤外線リモコン用（学習したコードを送信）--
+    Public Declare Function USB_IR_Send Lib "USB_IR_Library.dll" (ByVal sCode As String) As Integer
 
 End Class

@@ -1,0 +1,100 @@
+Imports System.Reflection
+Imports System.Text
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+'テスト用：data フォルダを作り、本体の Form1（既定のインスタンス）を起動して操作する
+Public Module App
+    Public ReadOnly Dir As String = Application.StartupPath
+    Public ReadOnly DataDir As String = Path.Combine(Dir, "data")
+    Public ReadOnly SJIS As Encoding = Encoding.GetEncoding(932)
+
+    '前のテストの data と、スタンドインの記録を消す
+    Public Sub Clean()
+        If Directory.Exists(DataDir) Then Directory.Delete(DataDir, True)
+        Directory.CreateDirectory(DataDir)
+        For Each f In {"devices.log", "schtasks.log", "schtasks.xml", "opener.log", "WELLAREL-T100.xml"}
+            File.Delete(Path.Combine(Dir, f))
+        Next
+    End Sub
+
+    'v35_Set.txt（地上 1～、BS 1～ のチャンネル）と追加の行
+    Public Sub Settings(kisyu As String, chs As String(), bss As String(), ParamArray extra As String())
+        Dim all = chs.Concat(bss).ToArray()
+        Dim l As New List(Of String) From {"[機種]:" & kisyu, "[チャンネル]:" & String.Join(",", all) & ","}
+        For i = 0 To 23
+            Dim c = If(i < 12, If(i < chs.Length, chs(i), "-"), If(i - 12 < bss.Length, bss(i - 12), "-"))
+            l.Add("[チャンネル設定" & i & "]:" & c)
+        Next
+        l.Add("[自動ワード局]:" & String.Concat(all.Select(Function(x) "■,")))
+        l.AddRange(extra)
+        File.WriteAllLines(Path.Combine(DataDir, "v35_Set.txt"), l)
+    End Sub
+
+    '番組キャッシュの1行：チャンネル番号(1～24)、今から何分後に始まり何分続くか
+    Public Function Program(no As Integer, station As String, fromNow As Integer, minutes As Integer, title As String, Optional genre As String = "105000", Optional setumei As String = "説明") As String
+        Dim s = Now.AddMinutes(fromNow), e = s.AddMinutes(minutes)
+        Return no.ToString("00") & "■" & s.ToString("yyyy/MM/dd") & "■" & station & "■" & s.ToString("HH:mm") & "■" & e.ToString("HH:mm") & "■" & genre & "■" & title & "■" & setumei
+    End Function
+
+    Public Sub Cache(ParamArray lines As String())
+        File.WriteAllLines(Path.Combine(DataDir, "v25_Cache.txt"), lines)
+    End Sub
+
+    '予約の1行（v25_Yoyaku.txt）
+    Public Function Reservation(tibs As String, ch As Integer, start As Date, minutes As Integer, title As String) As String
+        Dim e = start.AddMinutes(minutes)
+        Return String.Join("　,　", {tibs, ch.ToString(), start.ToString("yyyy"), start.ToString("MM/dd"), start.ToString("HH:mm"), e.ToString("yyyy"), e.ToString("MM/dd"), e.ToString("HH:mm"), title, start.ToString("yyyyMMddHHmm")})
+    End Function
+
+    Public Sub Reservations(ParamArray lines As String())
+        File.WriteAllLines(Path.Combine(DataDir, "v25_Yoyaku.txt"), lines)
+    End Sub
+
+    Public Function Start() As Form1
+        Dim f = 地デジチューナー_WELLAREL_T100_制御ソフト.My.MyProject.Forms.Form1
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Public Sub Finish(f As Form1)
+        f.Close()
+        Application.DoEvents()
+    End Sub
+
+    '非公開の処理を呼ぶ
+    Public Function Run(o As Object, name As String, ParamArray args As Object()) As Object
+        Return o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(o, args)
+    End Function
+
+    Public Function Field(o As Object, name As String) As Object
+        Return o.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
+    End Function
+
+    'タイマーを、時計が at を過ぎたところで動かす（制御早める秒で合わせる）
+    Public Sub Tick(f As Form1, at As Date)
+        f.TimeUD.Value = Math.Max(0, Math.Ceiling((at - Now).TotalSeconds))
+        Run(f, "Timer1_Tick", f, EventArgs.Empty)
+    End Sub
+
+    '次に出るメッセージボックスに答える
+    Public Sub Answer(r As DialogResult)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each fm As Form In Application.OpenForms
+                                   If fm.Modal Then t.Stop() : fm.DialogResult = r : Exit For
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    Public Function Log(name As String) As String
+        Dim p = Path.Combine(Dir, name)
+        Return If(File.Exists(p), File.ReadAllText(p), "")
+    End Function
+
+    Public Function Items(l As ListBox) As String()
+        Return l.Items.Cast(Of Object).Select(Function(x) x.ToString()).ToArray()
+    End Function
+End Module

@@ -1,0 +1,19 @@
+Public Class StartTests
+    <Fact>
+    Public Sub Start_ShowsSettingsReservationsAndCachedPrograms()
+        Clean()
+        Settings("WELLAREL-T100", {"ＮＨＫ総合", "日本テレビ"}, {}, "[ワード]:ニュース,", "[フィルター.ジャンル]:バラエティー")
+        Cache(Program(1, "ＮＨＫ総合", -60, 30, "終わった番組"), Program(1, "ＮＨＫ総合", -10, 30, "放送中"), Program(2, "日本テレビ", 30, 30, "ドラマ", "103000"))
+        Reservations(Reservation("地", 2, Now.AddHours(2), 30, "予約した番組"))
+        Dim f = Start()
+        Try
+            Assert.Equal("ＮＨＫ総合", f.Ch_set_1.SelectedItem)
+            Assert.Equal("ニュース", f.Word_List.Items(0))
+            Assert.Equal("予約した番組", f.YoyakuList.Items(0).SubItems(8).Text)
+            Assert.Equal("バラエティー", f.Combo_jan.SelectedItem)
+            Assert.Equal({"放送中"}, f.BangumiList.Items.Cast(Of ListViewItem).Select(Function(x) x.SubItems(8).Text))
+        Finally
+            Finish(f)
+        End Try
+    End Sub
+End Class
