@@ -37,7 +37,7 @@ Partial Public Class Form1
                 Next i
             End If
             sw.Close()
-            System.Diagnostics.Process.Start(DefDir & "\iepg.tvpi")
+            Hiraku_Go(DefDir & "\iepg.tvpi")
             If iepg_auto.Checked AndAlso iEPG_Mode(watasi)(0, 0).Value <> "" Then
                 Timer1.Stop() : Me.Visible = False : canceled = False
                 iEPGF = New Form2 : iEPGF.Show() : Application.DoEvents()

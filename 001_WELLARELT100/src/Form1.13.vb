@@ -43,7 +43,7 @@ DL_go_ch:
         Dim qq1 As String
         Dim ken1 As DateTime = DateTime.Now
         qq1 = ("https://www.tvkingdom.jp/chart/") + Ken_No1 + ".action?head=" + ken1.ToString("yyyyMMddHH00") + "&span=24&chartWidth=950&cellHeight=1&sticky=false&descriptive=true&iepgType=1&buttonType=1"
-        Process.Start(qq1)
+        Hiraku_Go(qq1)
         qq1 = ""
         ken1 = Nothing
     End Sub
@@ -127,7 +127,7 @@ DL_go_ch:
 
     Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
         If Not IO.File.Exists(Application.StartupPath + "\説明.htm") Then Exit Sub
-        Process.Start(Application.StartupPath + "\説明.htm")
+        Hiraku_Go(Application.StartupPath + "\説明.htm")
     End Sub
 
     Private Sub Oto_CheckedChanged(sender As Object, e As EventArgs) Handles Oto.Click

@@ -181,6 +181,17 @@ Partial Public Class Form1
     End Sub
 #End Region
 
+#Region "開く"
+    'URL やファイルを既定のソフトで開く（Mono の Process.Start は渡さないので xdg-open へ）
+    Private Sub Hiraku_Go(ByVal s As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & s.Replace("\", "/") & """")
+        Else
+            Process.Start(s)
+        End If
+    End Sub
+#End Region
+
 #Region "バルーン"
     'バルーン表示局の指定・解除
     Private Sub Ch_No_Click(sender As Object, e As EventArgs) Handles Ch_No_1.Click, Ch_No_2.Click, Ch_No_3.Click, Ch_No_4.Click, Ch_No_5.Click, Ch_No_6.Click, Ch_No_7.Click, Ch_No_8.Click, Ch_No_9.Click, Ch_No_10.Click, Ch_No_11.Click, Ch_No_12.Click,

@@ -324,7 +324,7 @@ Partial Public Class Form1
             s = s.Replace("」", "")
             s = s.Replace("[吹]", "")
             s = s.Replace("[映]", "映画 ")
-            System.Diagnostics.Process.Start("https://search.yahoo.co.jp/search?ei=UTF-8&fr=crmas&p=" & Uri.EscapeDataString(s))
+            Hiraku_Go("https://search.yahoo.co.jp/search?ei=UTF-8&fr=crmas&p=" & Uri.EscapeDataString(s))
             s = ""
         Catch ex As Exception
 

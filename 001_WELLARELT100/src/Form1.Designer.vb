@@ -544,7 +544,6 @@ Partial Class Form1
         Me.DTP22.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DTP22.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.DTP22.Location = New System.Drawing.Point(113, 71)
-        Me.DTP22.MaxDate = New Date(2022, 12, 31, 0, 0, 0, 0)
         Me.DTP22.MinDate = New Date(2020, 1, 1, 0, 0, 0, 0)
         Me.DTP22.Name = "DTP22"
         Me.DTP22.ShowUpDown = True
@@ -560,7 +559,6 @@ Partial Class Form1
         Me.DTP21.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DTP21.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.DTP21.Location = New System.Drawing.Point(18, 71)
-        Me.DTP21.MaxDate = New Date(2022, 12, 31, 0, 0, 0, 0)
         Me.DTP21.MinDate = New Date(2020, 1, 1, 0, 0, 0, 0)
         Me.DTP21.Name = "DTP21"
         Me.DTP21.ShowUpDown = True
@@ -1160,7 +1158,6 @@ Partial Class Form1
         Me.DTP12.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DTP12.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.DTP12.Location = New System.Drawing.Point(242, 42)
-        Me.DTP12.MaxDate = New Date(2022, 12, 31, 0, 0, 0, 0)
         Me.DTP12.MinDate = New Date(2020, 1, 1, 0, 0, 0, 0)
         Me.DTP12.Name = "DTP12"
         Me.DTP12.ShowUpDown = True
@@ -1175,7 +1172,6 @@ Partial Class Form1
         Me.DTP11.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DTP11.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.DTP11.Location = New System.Drawing.Point(141, 42)
-        Me.DTP11.MaxDate = New Date(2022, 12, 31, 0, 0, 0, 0)
         Me.DTP11.MinDate = New Date(2020, 1, 1, 0, 0, 0, 0)
         Me.DTP11.Name = "DTP11"
         Me.DTP11.ShowUpDown = True

@@ -43,7 +43,6 @@ Partial Class Form5
         Me.DTP12.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.DTP12.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DTP12.Location = New System.Drawing.Point(143, 163)
-        Me.DTP12.MaxDate = New Date(2022, 12, 31, 0, 0, 0, 0)
         Me.DTP12.MinDate = New Date(2020, 1, 1, 0, 0, 0, 0)
         Me.DTP12.Name = "DTP12"
         Me.DTP12.ShowUpDown = True
@@ -57,7 +56,6 @@ Partial Class Form5
         Me.DTP11.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.DTP11.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DTP11.Location = New System.Drawing.Point(40, 163)
-        Me.DTP11.MaxDate = New Date(2022, 12, 31, 0, 0, 0, 0)
         Me.DTP11.MinDate = New Date(2020, 1, 1, 0, 0, 0, 0)
         Me.DTP11.Name = "DTP11"
         Me.DTP11.ShowUpDown = True

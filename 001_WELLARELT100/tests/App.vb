@@ -78,15 +78,67 @@ Public Module App
         Run(f, "Timer1_Tick", f, EventArgs.Empty)
     End Sub
 
-    '次に出るメッセージボックスに答える
-    Public Sub Answer(r As DialogResult)
+    '次に出るモーダルの画面（メッセージボックスなど）に答える。答えた画面を返す
+    Public Function Answer(r As DialogResult) As List(Of Form)
+        Dim seen As New List(Of Form)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each fm As Form In Application.OpenForms
-                                   If fm.Modal Then t.Stop() : fm.DialogResult = r : Exit For
+                                   If fm.Modal Then t.Stop() : seen.Add(fm) : fm.DialogResult = r : Exit For
                                Next
                            End Sub
         t.Start()
+        Return seen
+    End Function
+
+    '秒が 31～38 になるまで待ち、次の分（予約の開始）を返す。そこから T100 の [OFF] [ON] [CH_] に手が届く
+    Public Function NextStart() As Date
+        Do While Now.Second < 31 Or Now.Second > 38
+            Threading.Thread.Sleep(500)
+        Loop
+        Dim n = Now
+        Return New Date(n.Year, n.Month, n.Day, n.Hour, n.Minute, 0).AddMinutes(1)
+    End Function
+
+    'ボタンのあるタブを開いて押す
+    Public Sub Press(b As Button)
+        Dim p As Control = b
+        Do Until p Is Nothing OrElse TypeOf p Is TabPage
+            p = p.Parent
+        Loop
+        If p IsNot Nothing Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
+        b.PerformClick()
+    End Sub
+
+    '外のプロセス（スタンドイン、ffmpeg）が書き終えるのを待つ
+    Public Function Eventually(ok As Func(Of Boolean)) As Boolean
+        For i = 1 To 100
+            If ok() Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
+    '番組表サイトのページ（DL_GO が読む data\DownLoad_0.txt）：局ごとに番組を並べる。局の最後の番組は終わりが分からないので捨てられる
+    Public Sub ChartPage(station As String, code As String, ParamArray programs As (fromNow As Integer, title As String, summary As String, genre As String)())
+        Dim sb As New StringBuilder("<div title=""" & station & """ style=""a""></div><div class=""cell-station-bottom-" & code & """ style=""b""></div>" & vbLf)
+        For Each p In programs
+            sb.Append("<div class=""cell-schedule cell-genre-" & p.genre & """><a class=""schedule-link"" href=""/schedule/" & code & Now.AddMinutes(p.fromNow).ToString("yyyyMMddHHmm") & ".action""><span class=""schedule-title C"">" & p.title & "</span><span class=""schedule-summary C"">" & p.summary & "</span><div class=""utileListIcon icon3""></div></a></div>" & vbLf)
+        Next
+        File.WriteAllText(Path.Combine(DataDir, "DownLoad_0.txt"), sb.ToString())
+    End Sub
+
+    Public Sub Click(c As Control)
+        Run(c, "OnClick", EventArgs.Empty)
+    End Sub
+
+    '一覧の行を選んでクリックする
+    Public Sub Pick(f As Form1, l As ListView, i As Integer)
+        f.TabControl1.SelectedTab = CType(l.Parent, TabPage)
+        Application.DoEvents()
+        l.Items(i).Selected = True
+        Assert.Equal(1, l.SelectedItems.Count)
+        Run(f, If(l Is f.BangumiList, "ListView1_Click", "ListView2_Click"), l, EventArgs.Empty)
     End Sub
 
     Public Function Log(name As String) As String

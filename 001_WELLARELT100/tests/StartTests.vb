@@ -17,3 +17,20 @@ Public Class StartTests
         End Try
     End Sub
 End Class
+
+Public Class FirstRunTests
+    <Fact>
+    Public Sub FirstRun_ShowsForm0ThenTheChannelTab()
+        Clean()
+        Dim seen = Answer(DialogResult.OK)
+        Dim f = Start()
+        Try
+            Assert.IsType(Of Form0)(seen.Single())
+            Assert.Equal("ＣＨ・設定", f.TabControl1.SelectedTab.Text)
+            Assert.False(f.Syokika.Enabled)
+        Finally
+            Finish(f)
+        End Try
+        Assert.True(File.Exists(Path.Combine(DataDir, "v35_Set.txt")))
+    End Sub
+End Class
