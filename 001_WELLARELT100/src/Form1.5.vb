@@ -181,8 +181,8 @@ Partial Public Class Form1
             ChSettei_Go() 'チャンネル指定を取得
 
             K = 0
-            For I = 1 To 23
-                If Ch_Set(0).SelectedIndex > 0 Then
+            For I = 0 To 23
+                If Ch_Set(I).SelectedIndex > 0 Then
                     K = K + 1
                     Exit For
                 End If

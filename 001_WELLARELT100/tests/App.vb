@@ -33,7 +33,11 @@ Public Module App
 
     '番組キャッシュの1行：チャンネル番号(1～24)、今から何分後に始まり何分続くか
     Public Function Program(no As Integer, station As String, fromNow As Integer, minutes As Integer, title As String, Optional genre As String = "105000", Optional setumei As String = "説明") As String
-        Dim s = Now.AddMinutes(fromNow), e = s.AddMinutes(minutes)
+        Return ProgramAt(no, station, Now.AddMinutes(fromNow), minutes, title, genre, setumei)
+    End Function
+
+    Public Function ProgramAt(no As Integer, station As String, s As Date, minutes As Integer, title As String, Optional genre As String = "105000", Optional setumei As String = "説明") As String
+        Dim e = s.AddMinutes(minutes)
         Return no.ToString("00") & "■" & s.ToString("yyyy/MM/dd") & "■" & station & "■" & s.ToString("HH:mm") & "■" & e.ToString("HH:mm") & "■" & genre & "■" & title & "■" & setumei
     End Function
 
@@ -136,6 +140,7 @@ Public Module App
     Public Sub Pick(f As Form1, l As ListView, i As Integer)
         f.TabControl1.SelectedTab = CType(l.Parent, TabPage)
         Application.DoEvents()
+        l.SelectedItems.Clear()
         l.Items(i).Selected = True
         Assert.Equal(1, l.SelectedItems.Count)
         Run(f, If(l Is f.BangumiList, "ListView1_Click", "ListView2_Click"), l, EventArgs.Empty)
@@ -144,6 +149,28 @@ Public Module App
     Public Function Log(name As String) As String
         Dim p = Path.Combine(Dir, name)
         Return If(File.Exists(p), File.ReadAllText(p), "")
+    End Function
+
+    '明日の hh:mm
+    Public Function Tomorrow(hh As Integer, Optional mm As Integer = 0) As Date
+        Return Today.AddDays(1).AddHours(hh).AddMinutes(mm)
+    End Function
+
+    '予約一覧を「局_ch 月日 開始-終了 番組名」で
+    Public Function Rows(f As Form1) As String()
+        Return f.YoyakuList.Items.Cast(Of ListViewItem).Select(Function(x) x.SubItems(0).Text & "_" & x.SubItems(1).Text & " " & x.SubItems(3).Text & " " & x.SubItems(4).Text & "-" & x.SubItems(6).Text & " " & x.SubItems(7).Text & " " & x.SubItems(8).Text).ToArray()
+    End Function
+
+    Public Function Row(ch As Integer, s As Date, minutes As Integer, title As String, Optional tibs As String = "地") As String
+        Return tibs & "_" & ch & " " & s.ToString("MM/dd HH:mm") & "-" & s.AddMinutes(minutes).ToString("MM/dd HH:mm") & " " & title
+    End Function
+
+    Public Function Titles(l As ListView) As String()
+        Return l.Items.Cast(Of ListViewItem).Select(Function(x) x.SubItems(8).Text).ToArray()
+    End Function
+
+    Public Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().Last()
     End Function
 
     Public Function Items(l As ListBox) As String()
