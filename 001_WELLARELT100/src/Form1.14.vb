@@ -342,9 +342,9 @@ Partial Public Class Form1
         Dim T() As String = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
         Dim fd As String = T(0).Substring(T(0).Length - 5, 5)
         If fd.Contains(".") = False Then
-            TextBox3.Text = T(0) & "\"
+            TextBox3.Text = T(0) & Path.DirectorySeparatorChar
         Else
-            Dim ss As Byte = CByte(T(0).LastIndexOf("\"))
+            Dim ss As Byte = CByte(T(0).LastIndexOf(Path.DirectorySeparatorChar))
             TextBox3.Text = T(0).Substring(0, ss + 1)
         End If
 

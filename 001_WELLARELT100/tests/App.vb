@@ -104,13 +104,19 @@ Public Module App
         Return New Date(n.Year, n.Month, n.Day, n.Hour, n.Minute, 0).AddMinutes(1)
     End Function
 
-    'ボタンのあるタブを開いて押す
-    Public Sub Press(b As Button)
-        Dim p As Control = b
+    'コントロールのあるタブを開いて、見えているかを返す
+    Public Function Shown(c As Control) As Boolean
+        Dim p As Control = c
         Do Until p Is Nothing OrElse TypeOf p Is TabPage
             p = p.Parent
         Loop
         If p IsNot Nothing Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
+        Return c.Visible
+    End Function
+
+    'ボタンのあるタブを開いて押す
+    Public Sub Press(b As Button)
+        Shown(b)
         b.PerformClick()
     End Sub
 

@@ -34,3 +34,25 @@ Public Class FirstRunTests
         Assert.True(File.Exists(Path.Combine(DataDir, "v35_Set.txt")))
     End Sub
 End Class
+
+Public Class TrayAndCloseTests
+    <Fact>
+    Public Sub DoubleClickHidesAndShows_ClosingSavesAndCleansUp()
+        Clean()
+        Settings("WELLAREL-T100", {"ＮＨＫ総合"}, {})
+        Dim f = Start()
+        Dim e As New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)
+        Run(f, "NotifyIcon1_MouseDoubleClick", f.NotifyIcon1, e)
+        Assert.False(f.Visible)
+        Run(f, "NotifyIcon1_MouseDoubleClick", f.NotifyIcon1, e)
+        Assert.True(f.Visible)
+        f.GaibuMei.Text = "閉じる前"
+        File.WriteAllText(Path.Combine(DataDir, "iepg.tvpi"), "")
+        File.WriteAllText(Path.Combine(Dir, "WELLAREL-T100.xml"), "    <Date>x</Date>" & vbCrLf, Text.Encoding.Unicode)
+        Finish(f)
+        Assert.False(f.NotifyIcon1.Visible)
+        Assert.Contains("[外部入力名]:閉じる前", File.ReadAllText(Path.Combine(DataDir, "v35_Set.txt")))
+        Assert.False(File.Exists(Path.Combine(DataDir, "iepg.tvpi")))
+        Assert.True(Eventually(Function() Log("schtasks.xml").Contains("<Date>" & Now.AddDays(-2).ToString("yyyy-MM-dd"))))
+    End Sub
+End Class
