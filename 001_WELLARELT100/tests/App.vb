@@ -95,6 +95,22 @@ Public Module App
         Return seen
     End Function
 
+    '次に出るファイル・フォルダの選択画面で path を選ぶ
+    Public Sub AnswerFile(path As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim fm = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal)
+                               If fm Is Nothing Then Exit Sub
+                               t.Stop()
+                               For Each c As Control In fm.Controls
+                                   If c.GetType().Name = "FolderBrowserTreeView" Then c.GetType().GetProperty("SelectedPath").SetValue(c, path)
+                                   If c.GetType() Is GetType(ComboBox) AndAlso c.Text = "" Then c.Text = path
+                               Next
+                               fm.Controls.OfType(Of Button).First(Function(b) b.Text = "OK" Or b.Text = "Open").PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
     '秒が 31～38 になるまで待ち、次の分（予約の開始）を返す。そこから T100 の [OFF] [ON] [CH_] に手が届く
     Public Function NextStart() As Date
         Do While Now.Second < 31 Or Now.Second > 38
