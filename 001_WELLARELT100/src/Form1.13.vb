@@ -211,7 +211,7 @@ DL_go_ch:
         Dim p As New Process
         With p.StartInfo
             .FileName = "USB赤外線リモコンアドバンス用.exe"
-            .WorkingDirectory = Application.StartupPath + ("\")
+            .WorkingDirectory = Application.StartupPath
         End With
         p.Start()
     End Sub

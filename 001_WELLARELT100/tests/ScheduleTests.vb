@@ -58,3 +58,55 @@ Public Class ScheduleTests
         End Try
     End Sub
 End Class
+
+Public Class ClockTests
+    <Fact>
+    Public Sub ClockCheck_AdjustsOnlyWhenTheFirstReservationIsFarOrPast()
+        Clean()
+        Settings("WELLAREL-T100", {"ＮＨＫ総合"}, {})
+        Reservations(Reservation("地", 1, Tomorrow(10), 30, "番組"))
+        Dim f = Start()
+        Try
+            Dim titles As New List(Of String)
+            AddHandler f.TextChanged, Sub() titles.Add(f.Text)
+            f.Label21.Text = "10:00:13"
+            f.Label21.Text = "10:00:43"
+            Assert.Empty(titles)
+            f.Label21.Text = "10:00:33"
+            Assert.Equal("時計を調整中・・", titles.First())
+        Finally
+            Finish(f)
+        End Try
+    End Sub
+
+    '時計が hh:m?:s? になるまで待つ（m = 分の一の位、s = 秒の十の位）
+    Private Shared Function WaitFor(m As Integer, s As Integer) As Date
+        Do Until Now.Minute Mod 10 = m AndAlso Now.Second \ 10 = s
+            Threading.Thread.Sleep(500)
+        Loop
+        Return Now
+    End Function
+
+    <Fact>
+    Public Sub EveryTenMinutesTheListDropsEndedPrograms_AndAutoDownloadRunsAtItsMinutes()
+        Clean()
+        Settings("WELLAREL-T100", {"ＮＨＫ総合"}, {}, "[自動ＤＬ]:True")
+        Dim n = Now.AddMinutes(10 - Now.Minute Mod 10 + 1)
+        Dim refresh = New Date(n.Year, n.Month, n.Day, n.Hour, n.Minute, 0)
+        Cache(ProgramAt(1, "ＮＨＫ総合", Now.AddMinutes(-5), CInt(Math.Ceiling((refresh - Now).TotalMinutes)) + 5, "終わる番組"), ProgramAt(1, "ＮＨＫ総合", refresh.AddMinutes(60), 30, "後の番組"))
+        Dim f = Start()
+        Try
+            Assert.Equal({"終わる番組", "後の番組"}, Titles(f.BangumiList))
+            WaitFor(1, 1)
+            Run(f, "Timer1_Tick", f, EventArgs.Empty)
+            Assert.Equal({"後の番組"}, Titles(f.BangumiList))
+
+            ChartPage("ＮＨＫ総合", "101024", (5, "自動で取った番組", "", "100000"), (35, "最後", "", "100000"))
+            WaitFor(2, 1)
+            Run(f, "Timer1_Tick", f, EventArgs.Empty)
+            Assert.Contains("自動で取った番組", File.ReadAllText(Path.Combine(DataDir, "v25_Cache.txt")))
+        Finally
+            Finish(f)
+        End Try
+    End Sub
+End Class

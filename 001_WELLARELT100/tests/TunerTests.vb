@@ -69,6 +69,8 @@ Public Class TunerTests
             f.Ti.PerformClick()
             Assert.Equal("USB_IR_Send A1" & vbLf & "USB_IR_Send T0" & vbLf & "USB_IR_Send C2" & vbLf & "USB_IR_Send T0" & vbLf & "USB_IR_Send T0" & vbLf, Log("devices.log"))
             Assert.Equal("地上", f.Toguru.Text)
+            Press(f.Button15)
+            Assert.True(Eventually(Function() Log("opener.log").Contains("USB赤外線リモコンアドバンス用.exe")))
         Finally
             Finish(f)
         End Try
