@@ -24,7 +24,7 @@ test: all
 	cd $(T1) && $(RUN) mono xunit.console.exe WELLARELT100.Tests.dll -noshadow -noappdomain -xml results.xml
 	dotnet build 002_part/tests -o $(T2)
 	cd $(T2) && $(RUN) mono xunit.console.exe 録画テスト.Tests.dll -noshadow -noappdomain -xml results.xml
-	@cat $(T1)/results.xml $(T2)/results.xml | grep -o 'passed="[0-9]*" failed="[0-9]*"' | awk -F'"' '{p+=$$2; f+=$$4} END {print p " passed, " f " failed"}'
+	@cat $(T1)/results.xml $(T2)/results.xml | grep -o '<assembly [^>]*' | grep -o 'passed="[0-9]*" failed="[0-9]*"' | awk -F'"' '{p+=$$2; f+=$$4} END {print p " passed, " f " failed"}'
 
 run: all
 	cd $(OUT) && $(RUN) mono WELLARELT100.exe
