@@ -27,14 +27,10 @@ Partial Public Class Form1
     '地上波へ切り替え（Shudo = リモコンタブのボタンから）
     Private Sub Ti_On(ByVal Shudo As Boolean)
         If IR_hantei = 4 Then
-            If CheckBox3.Checked = True Then
-                'トグル式：今がＢＳの時だけ押す
-                If BS_TI = False And Shudo = False Then Exit Sub
-                IR_Go("地上")
-                Toguru.SelectedIndex = 0
-            Else
-                IR_Go("地上")
-            End If
+            'トグル式：今がＢＳの時だけ押す
+            If CheckBox3.Checked = True And BS_TI = False And Shudo = False Then Exit Sub
+            IR_Go("地上")
+            If CheckBox3.Checked = True Then Toguru.SelectedIndex = 0
         ElseIf Kisyu.Text = "WELLAREL-BT200" Then
             HVTBT200_SetChannel(0, HVTBT200_NETWORK_DTT)
         End If
@@ -43,14 +39,10 @@ Partial Public Class Form1
     'ＢＳへ切り替え（Shudo = リモコンタブのボタンから）
     Private Sub Bs_On(ByVal Shudo As Boolean)
         If IR_hantei = 4 Then
-            If CheckBox3.Checked = True Then
-                'トグル式：今が地上の時だけ押す
-                If BS_TI = True And Shudo = False Then Exit Sub
-                IR_Go("ＢＳ")
-                Toguru.SelectedIndex = 1
-            Else
-                IR_Go("ＢＳ")
-            End If
+            'トグル式：今が地上の時だけ押す
+            If CheckBox3.Checked = True And BS_TI = True And Shudo = False Then Exit Sub
+            IR_Go("ＢＳ")
+            If CheckBox3.Checked = True Then Toguru.SelectedIndex = 1
         ElseIf Kisyu.Text = "WELLAREL-BT200" Then
             HVTBT200_SetChannel(0, HVTBT200_NETWORK_BS)
         End If
