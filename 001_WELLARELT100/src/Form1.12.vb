@@ -101,7 +101,7 @@ Partial Public Class Form1
                     Case "[外部入力名"
                         GaibuMei.Text = Split(sLine, "]:")(1)
                     Case "[フィルター.日"
-                        Combo_Hi.Text = Split(sLine, "]:")(1)
+                        sHi = Split(sLine, "]:")(1)
                     Case "[フィルター.ジャンル"
                         sJan = Split(sLine, "]:")(1)
                     Case "[ffmpegパス"

@@ -362,8 +362,8 @@ Partial Public Class Form1
             Do While objStreamReader1.Peek() > -1
                 strA = objStreamReader1.ReadLine
                 If strA.Length > 1 Then
-                    If BanData.Items.Count > 1 Then
-                        For d = BanData.Items.Count - 1 To 1 Step -1
+                    If BanData.Items.Count > 0 Then
+                        For d = BanData.Items.Count - 1 To 0 Step -1
                             strB = BanData.Items.Item(d).ToString
                             If UBound(Split(strB, "■")) > 5 Then
                                 If Split(strB, "■")(6).Contains(strA) = True Then

@@ -493,21 +493,21 @@ Public Class Form3
     Private Sub form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 
         If CanFlg Then
-            If Form1.BanData.Items.Count = 10 Then
+            If Form1.ListBox2.Items.Count = 10 Then
                 'バックアップ
                 Dim sEinzige(9) As String
-                sEinzige(0) = Form1.BanData.Items.Item(0)
-                sEinzige(1) = Form1.BanData.Items.Item(1)
-                sEinzige(2) = Form1.BanData.Items.Item(2)
-                sEinzige(3) = Form1.BanData.Items.Item(3)
-                sEinzige(4) = Form1.BanData.Items.Item(4)
-                sEinzige(5) = Form1.BanData.Items.Item(5)
-                sEinzige(6) = Form1.BanData.Items.Item(6)
-                sEinzige(7) = Form1.BanData.Items.Item(7)
-                sEinzige(8) = Form1.BanData.Items.Item(8)
-                sEinzige(9) = Form1.BanData.Items.Item(9)
+                sEinzige(0) = Form1.ListBox2.Items.Item(0)
+                sEinzige(1) = Form1.ListBox2.Items.Item(1)
+                sEinzige(2) = Form1.ListBox2.Items.Item(2)
+                sEinzige(3) = Form1.ListBox2.Items.Item(3)
+                sEinzige(4) = Form1.ListBox2.Items.Item(4)
+                sEinzige(5) = Form1.ListBox2.Items.Item(5)
+                sEinzige(6) = Form1.ListBox2.Items.Item(6)
+                sEinzige(7) = Form1.ListBox2.Items.Item(7)
+                sEinzige(8) = Form1.ListBox2.Items.Item(8)
+                sEinzige(9) = Form1.ListBox2.Items.Item(9)
                 Form1.YoyakuList.Items.Add(New ListViewItem(sEinzige))
-                Form1.BanData.Items.Clear()
+                Form1.ListBox2.Items.Clear()
             End If
         End If
         'タイマー起動

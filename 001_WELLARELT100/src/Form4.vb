@@ -392,20 +392,20 @@ Public Class Form4
 
     Private Sub form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If CanFlg = True Then
-            If Form1.BanData.Items.Count = 10 Then
-                Dim YoyakuWrite1 As String = Form1.BanData.Items(0)
-                Dim YoyakuWrite2 As String = Form1.BanData.Items(1)
-                Dim YoyakuWrite3 As String = Form1.BanData.Items(2)
-                Dim YoyakuWrite4 As String = Form1.BanData.Items(3)
-                Dim YoyakuWrite5 As String = Form1.BanData.Items(4)
-                Dim YoyakuWrite6 As String = Form1.BanData.Items(5)
-                Dim YoyakuWrite7 As String = Form1.BanData.Items(6)
-                Dim YoyakuWrite8 As String = Form1.BanData.Items(7)
-                Dim YoyakuWrite9 As String = Form1.BanData.Items(8)
-                Dim YoyakuWrite10 As String = Form1.BanData.Items(9)
+            If Form1.ListBox2.Items.Count = 10 Then
+                Dim YoyakuWrite1 As String = Form1.ListBox2.Items(0)
+                Dim YoyakuWrite2 As String = Form1.ListBox2.Items(1)
+                Dim YoyakuWrite3 As String = Form1.ListBox2.Items(2)
+                Dim YoyakuWrite4 As String = Form1.ListBox2.Items(3)
+                Dim YoyakuWrite5 As String = Form1.ListBox2.Items(4)
+                Dim YoyakuWrite6 As String = Form1.ListBox2.Items(5)
+                Dim YoyakuWrite7 As String = Form1.ListBox2.Items(6)
+                Dim YoyakuWrite8 As String = Form1.ListBox2.Items(7)
+                Dim YoyakuWrite9 As String = Form1.ListBox2.Items(8)
+                Dim YoyakuWrite10 As String = Form1.ListBox2.Items(9)
                 Dim Hikidasi As String() = {YoyakuWrite1, YoyakuWrite2, YoyakuWrite3, YoyakuWrite4, YoyakuWrite5, YoyakuWrite6, YoyakuWrite7, YoyakuWrite8, YoyakuWrite9, YoyakuWrite10}
                 Form1.YoyakuList.Items.Add(New ListViewItem(Hikidasi))
-                Form1.BanData.Items.Clear()
+                Form1.ListBox2.Items.Clear()
             End If
         End If
         Form1.Timer1.Stop()

@@ -14,12 +14,14 @@ Public Class GuideSettingsTests
             f6.Button1.PerformClick()
             Assert.Equal({"30文字でカット", "通販"}, File.ReadAllLines(Path.Combine(DataDir, "v23_jogai.txt"), SJIS))
 
-            ChartPage("ＮＨＫ総合", "101024", (5, "ニュース", "あいうえおかきくけこさしすせそたちつてとなにぬねのはひふへほまみむめも", "100000"),
+            ChartPage("ＮＨＫ総合", "101024", (5, "テレビ通販", "", "115000"), (20, "ニュース", "あいうえおかきくけこさしすせそたちつてとなにぬねのはひふへほまみむめも", "100000"),
                       (35, "通販番組", "買い物", "115000"), (65, "最後", "", "100000"))
             Run(f, "DL_GO")
             Assert.Equal({"ニュース"}, f.BangumiList.Items.Cast(Of ListViewItem).Select(Function(x) x.SubItems(8).Text))
             Assert.Equal("あいうえおかきくけこさしすせそたちつてとなにぬねのはひふへほ..", f.BangumiList.Items(0).SubItems(9).Text)
-            Assert.Contains("通販番組", File.ReadAllText(Path.Combine(DataDir, "除外した番組.txt"), SJIS))
+            Dim log = File.ReadAllText(Path.Combine(DataDir, "除外した番組.txt"), SJIS)
+            Assert.Contains("テレビ通販", log)
+            Assert.Contains("通販番組", log)
         Finally
             Finish(f)
         End Try

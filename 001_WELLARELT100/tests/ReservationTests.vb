@@ -74,6 +74,45 @@ Public Class ReservationTests
         End Try
     End Sub
 
+    '予約Ａ（明日 10:00-11:00）の時間を修正してＢ（12:00-13:00）に重ねる。番組表は 10 番組
+    Private Function EditOntoB(startAt As Date, stopAt As Date) As Form1
+        Clean()
+        Settings("WELLAREL-T100", {"ＮＨＫ総合", "日本テレビ"}, {})
+        Reservations(Reservation("地", 1, Tomorrow(10), 60, "Ａ"), Reservation("地", 2, Tomorrow(12), 60, "Ｂ"))
+        Cache(Enumerable.Range(0, 10).Select(Function(i) Program(2, "日本テレビ", 30 + 30 * i, 30, "番組" & i)).ToArray())
+        Dim f = Start()
+        Pick(f, f.YoyakuList, 0)
+        f.DTP21.Value = startAt
+        f.DTP22.Value = stopAt
+        Press(f.Button6)
+        Return f
+    End Function
+
+    'キャンセルの後：予約は元のまま（保存も）、番組表もそのまま
+    Private Sub AssertUnchanged(f As Form1)
+        Try
+            Assert.Equal({Row(1, Tomorrow(10), 60, "Ａ"), Row(2, Tomorrow(12), 60, "Ｂ")}, Rows(f))
+            Assert.Equal(10, f.BanData.Items.Count)
+        Finally
+            Finish(f)
+        End Try
+        Assert.Equal({Reservation("地", 1, Tomorrow(10), 60, "Ａ"), Reservation("地", 2, Tomorrow(12), 60, "Ｂ")}, File.ReadAllLines(Path.Combine(DataDir, "v25_Yoyaku.txt")).OrderBy(Function(x) x))
+    End Sub
+
+    <Fact>
+    Public Sub EditOverlapping_CancelInForm3_KeepsTheReservationAndTheGuide()
+        Dim f = EditOntoB(Tomorrow(10), Tomorrow(12, 30))
+        OpenForm(Of Form3)().Button3.PerformClick()
+        AssertUnchanged(f)
+    End Sub
+
+    <Fact>
+    Public Sub EditContaining_CancelInForm4_KeepsTheReservationAndTheGuide()
+        Dim f = EditOntoB(Tomorrow(11, 30), Tomorrow(13, 30))
+        OpenForm(Of Form4)().Button1.PerformClick()
+        AssertUnchanged(f)
+    End Sub
+
     <Fact>
     Public Sub ManualReservation_Form5_KeepsItsHistory()
         Clean()

@@ -91,7 +91,7 @@ Public Class ClockTests
     Public Sub EveryTenMinutesTheListDropsEndedPrograms_AndAutoDownloadRunsAtItsMinutes()
         Clean()
         Settings("WELLAREL-T100", {"ＮＨＫ総合"}, {}, "[自動ＤＬ]:True")
-        Dim n = Now.AddMinutes(10 - Now.Minute Mod 10 + 1)
+        Dim n = Now.AddMinutes(10 - (Now.Minute + 9) Mod 10)
         Dim refresh = New Date(n.Year, n.Month, n.Day, n.Hour, n.Minute, 0)
         Cache(ProgramAt(1, "ＮＨＫ総合", Now.AddMinutes(-5), CInt(Math.Ceiling((refresh - Now).TotalMinutes)) + 5, "終わる番組"), ProgramAt(1, "ＮＨＫ総合", refresh.AddMinutes(60), 30, "後の番組"))
         Dim f = Start()

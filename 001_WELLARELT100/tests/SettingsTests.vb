@@ -2,7 +2,7 @@
 Public Class SettingsTests
     Private Shared Function Snapshot(f As Form1) As String()
         Return {f.Kisyu.Text, f.GaibuMei.Text, f.Oto.Checked, f.CheckBox2.Checked, f.iepg_auto.Checked, f.NumericUpDown1.Value, f.NumericUpDown2.Value, f.NumericUpDown3.Value,
-                f.DGrid_hyo(0, 0).Value & "_" & f.DGrid_hyo(1, 0).Value, f.Ken_set1.Text, f.Ken_set2.Text, f.DL_Time.Text, f.Ch_No_3.Text, f.TimeUD.Value, f.Combo_jan.Text,
+                f.DGrid_hyo(0, 0).Value & "_" & f.DGrid_hyo(1, 0).Value, f.Ken_set1.Text, f.Ken_set2.Text, f.DL_Time.Text, f.Ch_No_3.Text, f.TimeUD.Value, f.Combo_jan.Text, f.Combo_Hi.Text,
                 f.NumericUpDown4.Value, f.CheckBox3.Checked, f.Toguru.SelectedIndex, f.TextBox4.Text, f.TextBox3.Text, f.CheckBox4.Checked, f.Ch_set_2.Text, f.BS_set_1.Text,
                 String.Join(",", f.Word_List.Items.Cast(Of String)), f.CheckedListBox1.GetItemChecked(1)}.Select(Function(x) x.ToString()).ToArray()
     End Function
@@ -29,6 +29,7 @@ Public Class SettingsTests
             Click(f.Ch_No_3)
             f.TimeUD.Value = 7
             f.Combo_jan.SelectedItem = "映画"
+            f.Combo_Hi.SelectedIndex = 1
             f.NumericUpDown4.Value = 10
             f.CheckBox3.Checked = True
             f.Toguru.SelectedIndex = 1

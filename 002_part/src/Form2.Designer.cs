@@ -93,7 +93,7 @@ namespace 録画テスト
             // 
             TrackBar1.LargeChange = 1;
             TrackBar1.Location = new Point(455, 362);
-            TrackBar1.Maximum = 40;
+            TrackBar1.Maximum = 60;
             TrackBar1.Name = "TrackBar1";
             TrackBar1.Size = new Size(159, 42);
             TrackBar1.TabIndex = 10;

@@ -59,6 +59,28 @@ namespace 録画テスト.Tests
         }
 
         [Fact]
+        public void Opening_WithValuesAboveTheOldSliderRange_ShowsThem()
+        {
+            var f1 = My.MyProject.Forms.Form1;
+            f1.Show();
+            f1.NumericUpDown13.Value = 0.25m;
+            f1.NumericUpDown11.Value = 1.25m;
+            var f2 = Open(Path.GetTempPath());
+            try
+            {
+                Assert.Equal(new[] { 0.25m, 1.25m }, new[] { f2.NumericUpDown13.Value, f2.NumericUpDown11.Value });
+                Assert.Equal(55, f2.TrackBar1.Value);
+                f2.RadioButton2.PerformClick();
+                Assert.Equal(55, f2.TrackBar1.Value);
+            }
+            finally
+            {
+                f2.Close();
+                f1.Close();
+            }
+        }
+
+        [Fact]
         public void SettingsReflect_CopiesTheFourValuesIntoForm1()
         {
             var f2 = Open(Path.GetTempPath());
