@@ -160,6 +160,7 @@ Partial Public Class Form1
             title = ""
             task_Go()
         Catch ex As Exception
+            MessageBox.Show(Me, ex.Message)
         End Try
     End Sub
 #End Region

@@ -7,8 +7,8 @@ Partial Public Class Form1
 
 #Region "iEPG"
     Private Sub iEPG_Go()
+        Dim rec_path As String, i As Integer, sw As IO.StreamWriter, n As Integer, iEPGF As Form2, j As Object
         Try
-            Dim rec_path As String, i As Integer, sw As IO.StreamWriter, n As Integer, iEPGF As Form2, j As Object
             sw = New StreamWriter(DefDir & "\iepg.tvpi", False, System.Text.Encoding.GetEncoding(932))
             sw.WriteLine("Content-type: application/x-tv-program-info; charset=Shift_JIS")
             sw.WriteLine("version: 1")
@@ -75,7 +75,9 @@ Partial Public Class Form1
             End If
             Timer1.Start() : Me.Visible = True
         Catch ex As Exception
-            Timer1.Start() : MessageBox.Show(Me, ex.Message)
+            If sw IsNot Nothing Then sw.Close()
+            If iEPGF IsNot Nothing Then iEPGF.Close() : iEPGF.Dispose()
+            Timer1.Start() : Me.Visible = True : MessageBox.Show(Me, ex.Message)
         End Try
     End Sub
 #End Region
@@ -107,6 +109,7 @@ Partial Public Class Form1
         End With
         If OFD.ShowDialog = Windows.Forms.DialogResult.OK Then
             File.Copy(OFD.FileName, Cache1, True)
+            If Err.Number <> 0 Then MessageBox.Show(Me, Err.Description) : Exit Sub
             Cache1_Go()
         End If
         OFD = Nothing
@@ -119,6 +122,7 @@ Partial Public Class Form1
             .RootFolder = System.Environment.SpecialFolder.Desktop
             If (.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK) Then
                 File.Copy(Cache1, .SelectedPath & "\" & "v25_Cache.txt", True)
+                If Err.Number <> 0 Then MessageBox.Show(Me, Err.Description)
             End If
         End With
     End Sub
@@ -132,6 +136,7 @@ Partial Public Class Form1
         End With
         If OFD.ShowDialog = Windows.Forms.DialogResult.OK Then
             File.Copy(OFD.FileName, Cache2, True)
+            If Err.Number <> 0 Then MessageBox.Show(Me, Err.Description) : Exit Sub
             Cache2_Go() : task_Go()
         End If
         OFD = Nothing
@@ -144,6 +149,7 @@ Partial Public Class Form1
             .RootFolder = System.Environment.SpecialFolder.Desktop
             If (.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK) Then
                 File.Copy(Cache2, .SelectedPath & "\" & "v25_Yoyaku.txt", True)
+                If Err.Number <> 0 Then MessageBox.Show(Me, Err.Description)
             End If
         End With
     End Sub

@@ -237,8 +237,8 @@ Partial Public Class Form1
                                         iEPG_Mode(0).Rows.Add()
                                         iEPG_Mode(0).Item(0, Init_cnt).Value = Split(ssplit(i), "_")(0)
                                         iEPG_Mode(0).Item(1, Init_cnt).Value = Split(ssplit(i), "_")(1)
+                                        Init_cnt = Init_cnt + 1
                                     End If
-                                    Init_cnt = Init_cnt + 1
                                 End If
                             Next
                         End If
@@ -254,8 +254,8 @@ Partial Public Class Form1
                                         iEPG_Mode(1).Rows.Add()
                                         iEPG_Mode(1).Item(0, Init_cnt).Value = Split(ssplit(i), "_")(0)
                                         iEPG_Mode(1).Item(1, Init_cnt).Value = Split(ssplit(i), "_")(1)
+                                        Init_cnt = Init_cnt + 1
                                     End If
-                                    Init_cnt = Init_cnt + 1
                                 End If
                             Next
                         End If
@@ -271,8 +271,8 @@ Partial Public Class Form1
                                         iEPG_Mode(2).Rows.Add()
                                         iEPG_Mode(2).Item(0, Init_cnt).Value = Split(ssplit(i), "_")(0)
                                         iEPG_Mode(2).Item(1, Init_cnt).Value = Split(ssplit(i), "_")(1)
+                                        Init_cnt = Init_cnt + 1
                                     End If
-                                    Init_cnt = Init_cnt + 1
                                 End If
                             Next
                         End If
@@ -375,8 +375,8 @@ Partial Public Class Form1
                                 iEPG_Mode(Mode_cnt).Rows.Add()
                                 iEPG_Mode(Mode_cnt).Item(0, Init_cnt).Value = Split(ssplit(i), "_")(0)
                                 iEPG_Mode(Mode_cnt).Item(1, Init_cnt).Value = Split(ssplit(i), "_")(1)
+                                Init_cnt = Init_cnt + 1
                             End If
-                            Init_cnt = Init_cnt + 1
                         End If
                     Next
                 End If
@@ -397,7 +397,7 @@ Partial Public Class Form1
             End If
 
             sLine = sr.ReadLine()
-            If sLine.Contains(",") = True Then
+            If sLine IsNot Nothing AndAlso sLine.Contains(",") = True Then
                 For Init_cnt = 0 To 23
                     Ch_No(Init_cnt).Text = Split(sLine, ",")(Init_cnt)
                 Next

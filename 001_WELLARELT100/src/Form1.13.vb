@@ -278,7 +278,7 @@ DL_go_ch:
 
     Private Sub Hozon_Go()
         Dim strLine As String
-        Dim no, no2 As Byte
+        Dim no, no2 As Integer
         strLine = ""
         Dim writer As New StreamWriter(SetFile1, False, System.Text.Encoding.GetEncoding(65001))
         writer.WriteLine("[機種]:" + Kisyu.Text)

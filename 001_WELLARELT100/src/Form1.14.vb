@@ -225,6 +225,8 @@ Partial Public Class Form1
                 End If
             Next
         End If
+        If q1m = YoyakuList.Items.Count Then Exit Sub '始まる予約がない
+        Err.Clear() 'ほかの予約の読めない日時は、この録画に関わらない
         q = CInt(SpanT.TotalSeconds)
 
         tmp = YoyakuList.Items(q1m).SubItems(8).Text
@@ -261,6 +263,7 @@ Partial Public Class Form1
         sr.Close()
 
         str = str.Replace(vbCrLf, "")
+        If Err.Number <> 0 Then Exit Sub '予約か設定ファイルを読めなかった
 
         System.IO.File.AppendAllText(DefDir & "\制御ログ_" & kkk.ToString("ddd") & ".txt", vbCrLf & str & " -t " & q & " """ & TextBox3.Text & wStr & ".mp4""" & vbCrLf & vbCrLf, System.Text.Encoding.GetEncoding(932))
 
@@ -268,11 +271,11 @@ Partial Public Class Form1
         If Pro.Length <> 0 Then
 
             AppActivate(TextBox4.Text)
-            SendKeys.SendWait("{q}")
+            If Err.Number = 0 Then SendKeys.SendWait("{q}")
             For i = 0 To 240
                 Thread.Sleep(500)
                 Application.DoEvents()
-                q -= 1
+                q = CInt(ccc.Subtract(DateTime.Now).TotalSeconds)
                 Pro2 = Process.GetProcessesByName("ffmpeg")
                 If Pro2.Length = 0 Then Exit For
             Next
@@ -340,7 +343,7 @@ Partial Public Class Form1
 
     Private Sub TextBox3_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox3.DragDrop
         Dim T() As String = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
-        Dim fd As String = T(0).Substring(T(0).Length - 5, 5)
+        Dim fd As String = Strings.Right(T(0), 5)
         If fd.Contains(".") = False Then
             TextBox3.Text = T(0) & Path.DirectorySeparatorChar
         Else

@@ -145,7 +145,7 @@ Partial Public Class Form1
                     Next
                 End If
 
-                If (ListBox2.Items.Count = 0) Or (BanData.Items.Count = 0) Then Exit For
+                If (ListBox2.Items.Count = 0) Or (BanData.Items.Count = 0) Then Continue For
 
                 '============================================================================
                 'ここまで。局コード名と取得したデータを結合
@@ -171,7 +171,7 @@ Partial Public Class Form1
                 Me.Text = "データを編集中・・ " & e + 1 & " / " & H & "　* *"
                 System.Windows.Forms.Application.DoEvents()
 
-                If BanData.Items.Count < 3 Then Exit For
+                If BanData.Items.Count < 3 Then Continue For
                 For F = 0 To BanData.Items.Count - 1
                     If BanData.Items(0).ToString.Contains("■ジャンル■") = True Then
                         strA = BanData.Items.Item(0)
@@ -193,10 +193,11 @@ Partial Public Class Form1
                             c = c.Insert(7, "/")
                             c = c.Insert(10, "■")
                             c = c.Insert(13, ":")
-                            BanData.Items.Add(strA.Replace(strB, c))
-                            BanData.Items.RemoveAt(0)
+                            strA = strA.Replace(strB, c)
                         End If
                     End If
+                    BanData.Items.Add(strA)
+                    BanData.Items.RemoveAt(0)
 
                 Next
 
@@ -205,7 +206,7 @@ Partial Public Class Form1
                 '============================================================================
                 Me.Text = "データを編集中・・ " & e + 1 & " / " & H & "　*"
                 System.Windows.Forms.Application.DoEvents()
-                If BanData.Items.Count < 2 Then Exit For
+                If BanData.Items.Count < 2 Then Continue For
                 Dim objStreamWriter1 As New System.IO.StreamWriter(DefDir & "\DL_" & e & ".txt", False, System.Text.Encoding.GetEncoding(65001))
 
                 For F = 0 To BanData.Items.Count - 2

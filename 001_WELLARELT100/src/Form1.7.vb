@@ -212,6 +212,7 @@ Partial Public Class Form1
             DA = Nothing : B = Nothing : TS = Nothing
 
         Catch ex As Exception
+            BangumiList.EndUpdate()
             TabControl1.TabPages(2).Text = "！"
             TextBox2.Text &= vbNewLine & vbNewLine & "番組表 エラー！" & vbNewLine & ex.Message & vbNewLine & vbNewLine
             Me.Cursor = Cursors.Default

@@ -360,7 +360,7 @@ Partial Public Class Form1
             End If
 
             ' 時間が逆転していた場合
-            If Split(StartJihuku, ":")(0) * 1 > Split(StopJihuku, ":")(0) * 1 Then
+            If StartJihuku.Replace(":", "") * 1 > StopJihuku.Replace(":", "") * 1 Then
                 Dim x As DateTime
                 x = CDate(StopDate)
                 StopDate = x.AddDays(1).ToString("MM/dd")
@@ -492,6 +492,7 @@ Partial Public Class Form1
 
             ' 予約に追加
             YoyakuList.Items.Add(New ListViewItem(lvi))
+            ListBox2.Items.Clear()
 
             If Len(resetsu) > 18 Then resetsu = resetsu.Substring(0, 16) & ".."
 
@@ -518,6 +519,8 @@ Partial Public Class Form1
             task_Go()
 
         Catch ex As Exception
+            If ListBox2.Items.Count = 10 Then YoyakuList.Items.Add(New ListViewItem(ListBox2.Items.Cast(Of String).ToArray())) : ListBox2.Items.Clear()
+            MessageBox.Show(Me, ex.Message)
         End Try
     End Sub
 

@@ -300,6 +300,7 @@ Public Class Form3
         font1.Dispose()
         Gc1_Pink.Dispose()
         Gc1_Blue.Dispose()
+        Gc1_Black.Dispose()
         Myペン.Dispose()
         Gc1.Dispose()
 

@@ -221,6 +221,7 @@ Public Class Form4
         '後処理
         Font1.Dispose()
         myBrush.Dispose()
+        myBrush2.Dispose()
         myPen.Dispose()
 
         G.Dispose()
@@ -311,7 +312,7 @@ Public Class Form4
             Dim YoyakuWrite4 As String = Niti1.Text
             Dim YoyakuWrite5 As String = NUD1.Text + ":" + NUD2.Text
             Dim YoyakuWrite6 As String = tosi1.Text
-            Dim YoyakuWrite7 As String = Niti1.Text
+            Dim YoyakuWrite7 As String = Niti2.Text
             Dim YoyakuWrite8 As String = NUD5.Text + ":" + NUD6.Text
             Dim YoyakuWrite9 As String = Pro1.Text
             Dim YoyakuWrite10 As String = ""
@@ -339,7 +340,7 @@ Public Class Form4
             '新しい方のProを作る
             YoyakuWrite4 = Niti2.Text '月日
             YoyakuWrite5 = NUD7.Text + ":" + NUD8.Text '時刻
-            If (CDbl(NUD5.Text) * 1) > CDbl(NUD3.Text) * 1 Then '列-後が、前日にまたがる場合に月日を１日加算
+            If (CDbl(NUD5.Text) * 1) > CDbl(NUD7.Text) * 1 Then '列-後が、前日にまたがる場合に月日を１日加算
                 Dim DTP22v As DateTime = CDate(YoyakuWrite4)
                 Dim DTP22n As DateTime = DTP22v.AddDays(1) '1日足して１日加算
                 YoyakuWrite4 = DTP22n.ToString("MM/dd")
@@ -362,7 +363,7 @@ Public Class Form4
                 Dim DTP22n As DateTime = DTP22v.AddDays(1) '1日足して１日加算
                 YoyakuWrite7 = DTP22n.ToString("MM/dd")
             End If
-            If (CDbl(Split(YoyakuWrite4, "/")(0)) * 1) < Dori.Month * 1 Then '1年足して１年加算
+            If (CDbl(Split(YoyakuWrite7, "/")(0)) * 1) < Dori.Month * 1 Then '1年足して１年加算
                 Dim Dtp1 As DateTime = Dori.AddYears(1)
                 YoyakuWrite6 = Dtp1.ToString("yyyy")
             End If

@@ -13,7 +13,10 @@ Public Class GuideTests
             Assert.False(File.Exists(Path.Combine(DataDir, "v25_Cache.txt")))
 
             f.Ch_set_2.SelectedItem = "ＮＨＫ総合"
+            f.DL_Time.SelectedItem = "2日分" '1ページ目は番組なし、2ページ目はリンクのない放送休止から
             ChartPage("ＮＨＫ総合", "101024", (5, "ニュース", "今日の", "100000"), (35, "ドラマ", "第1話", "103000"), (65, "最後", "", "100000"))
+            File.WriteAllText(Path.Combine(DataDir, "DownLoad_1.txt"), "<div class=""cell-schedule cell-genre-100000""><span class=""schedule-title C"">放送休止</span><div class=""utileListIcon icon3""></div></div>" & vbLf & File.ReadAllText(Path.Combine(DataDir, "DownLoad_0.txt")))
+            File.WriteAllText(Path.Combine(DataDir, "DownLoad_0.txt"), "<html><body>メンテナンス中</body></html>")
             Press(f.DL_Button)
             Assert.False(f.Ch_set_1.Enabled)
             Assert.Equal({"ＮＨＫ総合"}, f.CheckedListBox1.Items.Cast(Of String))
@@ -59,6 +62,17 @@ Public Class GuideTests
             Click(f.Label32)
             Assert.Equal("ジャンル", f.Label32.Text)
             Assert.Equal(6, f.BangumiList.Items.Count)
+        Finally
+            Finish(f)
+        End Try
+
+        '欠けた行はエラーとして出し、一覧はそのまま描かれる
+        Cache(ProgramAt(1, "ＮＨＫ総合", Tomorrow(10), 60, "Ｎ0"), "01■" & Tomorrow(11).ToString("yyyy/MM/dd") & "■ＮＨＫ総合■11:00■12:00■103000")
+        f = Start()
+        Try
+            Assert.Contains("番組表 エラー！", f.TextBox2.Text)
+            Application.DoEvents()
+            Assert.True(f.BangumiList.Items(0).Bounds.Height > 0)
         Finally
             Finish(f)
         End Try

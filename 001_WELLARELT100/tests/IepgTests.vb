@@ -3,7 +3,7 @@ Public Class IepgTests
     <Fact>
     Public Sub KeyMacroShowsForm2AndStopsWhenTheMouseIsOverIt_ResetClearsTheGrids()
         Clean()
-        Settings("WELLAREL-T100", {"ＮＨＫ総合"}, {}, "[キー操作]:True", "[キー操作秒1]:1", "[キー操作秒2]:0.3", "[iPEG操作1]:TAB_3　,　")
+        Settings("WELLAREL-T100", {"ＮＨＫ総合"}, {}, "[キー操作]:True", "[キー操作秒1]:1", "[キー操作秒2]:0.3", "[iPEG操作1]:ENTER_0　,　TAB_3　,　")
         Reservations(Reservation("地", 1, Tomorrow(10), 30, "番組"))
         Dim f = Start()
         Try
@@ -20,6 +20,15 @@ Public Class IepgTests
             Assert.True(f.canceled)
             Assert.True(seen.IsDisposed)
             Assert.True(f.Visible)
+            Assert.Equal({"TAB", "3"}, {f.DGrid_hyo(0, 0).Value, f.DGrid_hyo(1, 0).Value})
+
+            '回数が数でないとき：エラーを出し、Form2 を閉じて画面を戻す
+            f.DGrid_hyo(1, 0).Value = "x"
+            Answer(DialogResult.OK)
+            Pick(f, f.YoyakuList, 0)
+            Press(f.Button8)
+            Assert.True(f.Visible)
+            Assert.Empty(Application.OpenForms.OfType(Of Form2)())
 
             Answer(DialogResult.Yes)
             Press(f.Button9)

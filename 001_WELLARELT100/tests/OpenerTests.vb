@@ -41,6 +41,9 @@ Public Class OpenerTests
         Reservations(Reservation("地", 1, st, 1, "[XP]録画する番組"))
         Dim f = Start()
         Try
+            Run(f, "FFMPEG_Go") '始まる予約がまだない：録画しない
+            Assert.False(File.Exists(Path.Combine(DataDir, "制御ログ_" & Now.ToString("ddd") & ".txt")))
+            Assert.Empty(Process.GetProcessesByName("ffmpeg"))
             Tick(f, st.AddSeconds(-9))
             Dim mp4 = folder & st.ToString("yy年MM月dd日HH時mm分") & "-録画する番組.mp4"
             Assert.Contains("-y -f lavfi -i testsrc=size=64x48:rate=5 -pix_fmt yuv420p -t ", File.ReadAllText(Path.Combine(DataDir, "制御ログ_" & Now.ToString("ddd") & ".txt"), SJIS))

@@ -23,6 +23,8 @@ Public Class RecordingTests
             Drop(f, "TextBox3_DragDrop", Path.Combine(DataDir, "ffmpeg_XP.txt"))
             Assert.Equal(DataDir & "/", f.TextBox3.Text)
             Assert.True(Shown(f.Panel4))
+            Drop(f, "TextBox3_DragDrop", "/tmp")
+            Assert.Equal("/tmp/", f.TextBox3.Text)
 
             f.TextBox3.Text = "/nowhere/"
             Answer(DialogResult.OK)

@@ -53,6 +53,18 @@ Public Class ReservationTests
         End Try
     End Sub
 
+    'ＡをＢに重ねて Form4 の「長い番組を分割する」を押した後の予約一覧
+    Private Function AfterSplit(aStart As Date, aMinutes As Integer, bStart As Date, bMinutes As Integer) As String()
+        Dim f = WithA(aStart, aMinutes, bStart, bMinutes)
+        Try
+            Press(f.Yoyaku_Button)
+            OpenForm(Of Form4)().Button3.PerformClick()
+            Return Rows(f)
+        Finally
+            Finish(f)
+        End Try
+    End Function
+
     <Fact>
     Public Sub ContainingOverlap_Form4_ReplaceOrSplit()
         Dim f = WithA(Tomorrow(10), 120, Tomorrow(10, 30), 30)
@@ -64,14 +76,10 @@ Public Class ReservationTests
             Finish(f)
         End Try
 
-        f = WithA(Tomorrow(10), 120, Tomorrow(10, 30), 30)
-        Try
-            Press(f.Yoyaku_Button)
-            OpenForm(Of Form4)().Button3.PerformClick()
-            Assert.Equal({Row(1, Tomorrow(10), 30, "Ａ"), Row(2, Tomorrow(10, 30), 30, "Ｂ"), Row(1, Tomorrow(11), 60, "Ａ")}, Rows(f))
-        Finally
-            Finish(f)
-        End Try
+        Assert.Equal({Row(1, Tomorrow(10), 30, "Ａ"), Row(2, Tomorrow(10, 30), 30, "Ｂ"), Row(1, Tomorrow(11), 60, "Ａ")}, AfterSplit(Tomorrow(10), 120, Tomorrow(10, 30), 30))
+        '日をまたぐＡ（22:00-02:00）の分割：Ｂが 23:00 の日、Ｂが 0:30 の日
+        Assert.Equal({Row(1, Tomorrow(22), 60, "Ａ"), Row(2, Tomorrow(23), 30, "Ｂ"), Row(1, Tomorrow(23, 30), 150, "Ａ")}, AfterSplit(Tomorrow(22), 240, Tomorrow(23), 30))
+        Assert.Equal({Row(1, Tomorrow(22), 150, "Ａ"), Row(2, Tomorrow(24, 30), 30, "Ｂ"), Row(1, Tomorrow(25), 60, "Ａ")}, AfterSplit(Tomorrow(22), 240, Tomorrow(24, 30), 30))
     End Sub
 
     '予約Ａ（明日 10:00-11:00）の時間を修正してＢ（12:00-13:00）に重ねる。番組表は 10 番組

@@ -51,14 +51,26 @@ Public Class SettingsTests
     <Fact>
     Public Sub TheOldSettingsFileIsRead()
         Clean()
-        File.WriteAllLines(Path.Combine(DataDir, "v25_Set.txt"), {"WELLAREL-BT200", "ＮＨＫ総合,ＢＳ日テレ,", "ＮＨＫ総合", "-", "-", "-", "-", "-", "-", "-", "-", "-", "-", "-",
+        Dim lines = {"WELLAREL-BT200", "ＮＨＫ総合,ＢＳ日テレ,", "ＮＨＫ総合", "-", "-", "-", "-", "-", "-", "-", "-", "-", "-", "-",
             "ＢＳ日テレ", "-", "-", "-", "-", "-", "-", "-", "-", "-", "-", "-", "1", "外部", "■,□,", "ニュース,", "1", "0", "2", "1", "1", "ENTER_1　,　", "", "", "0",
-            "大阪", "-", "2日分", "0", String.Join(",", Enumerable.Range(0, 24).Select(Function(i) If(i = 1, "2 ★", ((i Mod 12) + 1) & " :"))) & ",", "5", "全て", "ドラマ", "8"})
+            "大阪", "-", "2日分", "0", String.Join(",", Enumerable.Range(0, 24).Select(Function(i) If(i = 1, "2 ★", ((i Mod 12) + 1) & " :"))) & ",", "5", "全て", "ドラマ", "8"}
+        File.WriteAllLines(Path.Combine(DataDir, "v25_Set.txt"), lines)
         Dim f = Start()
         Try
             Assert.Equal({"WELLAREL-BT200", "ＮＨＫ総合", "ＢＳ日テレ", "True", "外部", "True", "False", "ニュース", "True", "ENTER", "大阪", "2日分", "2 ★", "5", "ドラマ", "8"},
                          {f.Kisyu.Text, f.Ch_set_1.Text, f.BS_set_1.Text, f.Oto.Checked.ToString(), f.GaibuMei.Text, f.CheckedListBox1.GetItemChecked(0).ToString(), f.CheckedListBox1.GetItemChecked(1).ToString(),
                           f.Word_List.Items(0).ToString(), f.CheckBox2.Checked.ToString(), f.DGrid_tei(0, 0).Value.ToString(), f.Ken_set1.Text, f.DL_Time.Text, f.Ch_No_2.Text, f.TimeUD.Value.ToString(), f.Combo_jan.Text, f.NumericUpDown4.Value.ToString()})
+        Finally
+            Finish(f)
+        End Try
+
+        '自動ＤＬの行で終わる古いファイル：その先の予約も読まれる
+        Clean()
+        File.WriteAllLines(Path.Combine(DataDir, "v25_Set.txt"), lines.Take(43))
+        Reservations(Reservation("地", 1, Tomorrow(10), 30, "番組"))
+        f = Start()
+        Try
+            Assert.Equal({"WELLAREL-BT200", "大阪", "番組"}, {f.Kisyu.Text, f.Ken_set1.Text, f.YoyakuList.Items(0).SubItems(8).Text})
         Finally
             Finish(f)
         End Try

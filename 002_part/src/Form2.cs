@@ -172,7 +172,7 @@ namespace 録画テスト
                         proStartInfo.Arguments = ffmpeg_mozi;
                         proStartInfo.CreateNoWindow = false; // 新しいウィンドウが開く場合の引数。WindowStyle設定時はfalseでうまくいく
                         proStartInfo.WindowStyle = ProcessWindowStyle.Hidden; // コンソール未表示
-                        Process.Start(proStartInfo);
+                        Process.Start(proStartInfo)?.Dispose();
                         for (byte j = 0; j <= 9; j++)
                         {
                             System.Threading.Thread.Sleep(333);
@@ -194,7 +194,9 @@ namespace 録画テスト
 
         private void gazou_go()
         {
+            var mae = PictureBox2.BackgroundImage;
             PictureBox2.BackgroundImage = null;
+            mae?.Dispose();
             if (!File.Exists(TextBox10.Text))
             {
             }
@@ -247,7 +249,7 @@ namespace 録画テスト
         {
             string gazo_path;
             string[] gazou_path;
-            if (!File.Exists(TextBox10.Text))
+            if (!File.Exists(TextBox10.Text) || !Directory.Exists(douga_path))
             {
             }
             else
@@ -291,6 +293,7 @@ namespace 録画テスト
             }
             catch (Exception ex)
             {
+                MessageBox.Show(this, ex.Message);
             }
         }
 

@@ -59,6 +59,20 @@ namespace 録画テスト.Tests
         }
 
         [Fact]
+        public void WithoutASaveFolder_ASecondPictureIsTakenAndClosingWorks()
+        {
+            var folder = Path.Combine(Path.GetTempPath(), "rokuga_test_" + Guid.NewGuid().ToString("N")) + "/";
+            Directory.CreateDirectory(folder);
+            using (var bmp = new Bitmap(8, 8)) { bmp.Save(folder + "a.png"); bmp.Save(folder + "b.png"); }
+            var f2 = Open("");
+            Drop(f2, folder + "a.png");
+            Drop(f2, folder + "b.png");
+            Assert.Equal(folder + "b.png", f2.TextBox10.Text);
+            f2.Close();
+            My.MyProject.Forms.Form1.Close();
+        }
+
+        [Fact]
         public void Opening_WithValuesAboveTheOldSliderRange_ShowsThem()
         {
             var f1 = My.MyProject.Forms.Form1;
