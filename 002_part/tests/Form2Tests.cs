@@ -65,11 +65,17 @@ namespace 録画テスト.Tests
             Directory.CreateDirectory(folder);
             using (var bmp = new Bitmap(8, 8)) { bmp.Save(folder + "a.png"); bmp.Save(folder + "b.png"); }
             var f2 = Open("");
-            Drop(f2, folder + "a.png");
-            Drop(f2, folder + "b.png");
-            Assert.Equal(folder + "b.png", f2.TextBox10.Text);
-            f2.Close();
-            My.MyProject.Forms.Form1.Close();
+            try
+            {
+                Drop(f2, folder + "a.png");
+                Drop(f2, folder + "b.png");
+                Assert.Equal(folder + "b.png", f2.TextBox10.Text);
+            }
+            finally
+            {
+                f2.Close();
+                My.MyProject.Forms.Form1.Close();
+            }
         }
 
         [Fact]
