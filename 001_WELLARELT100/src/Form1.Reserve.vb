@@ -2,12 +2,6 @@ Imports System.IO.Ports
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region " Windows フォーム デザイナーで生成されたコード "
-
-#Region "変数とか"
-#End Region
-
-#End Region
     Private Sub Yoyaku_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Yoyaku_Button.Click, BangumiList.DoubleClick
 
         ListBox2.Items.Clear()
