@@ -221,7 +221,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ListView1_Click(sender As Object, e As EventArgs) Handles BangumiList.Click
+    Private Sub BangumiList_Click(sender As Object, e As EventArgs) Handles BangumiList.Click
 
         Me.Text = Ver
 
@@ -298,7 +298,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ListView1_MouseDown(sender As Object, e As MouseEventArgs) Handles BangumiList.MouseDown
+    Private Sub BangumiList_MouseDown(sender As Object, e As MouseEventArgs) Handles BangumiList.MouseDown
         If Control.MouseButtons = Windows.Forms.MouseButtons.Right Then
             ContextMenuStrip2.Show(Cursor.Position.X, Cursor.Position.Y)
             If BangumiList.SelectedItems.Count <> 0 Then

@@ -301,7 +301,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub CheckBox4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.Click
+    Private Sub CheckBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.Click
         If CheckBox4.Checked = True Then
             If System.IO.Directory.Exists(TextBox3.Text) = False Then
                 TextBox3.Text = "保存フォルダ　（D＆D）"
@@ -354,7 +354,7 @@ Partial Public Class Form1
         ffmpegFile_Go()
     End Sub
 
-    Private Sub dire_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.DoubleClick
+    Private Sub TextBox3_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.DoubleClick
         On Error Resume Next
         Shell("rundll32.exe url.dll,FileProtocolHandler " & TextBox3.Text, AppWinStyle.NormalFocus)
     End Sub

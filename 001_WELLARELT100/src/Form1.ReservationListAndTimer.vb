@@ -166,7 +166,7 @@ Partial Public Class Form1
 #End Region
 
 #Region "削除[予約一覧]"
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         'ボタンから削除するとき・・ 
         Try
             System.Media.SystemSounds.Beep.Play()
@@ -184,7 +184,7 @@ Partial Public Class Form1
 #End Region
 
 #Region "DELキーで削除[予約一覧]"
-    Private Sub ListView2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles YoyakuList.KeyUp
+    Private Sub YoyakuList_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles YoyakuList.KeyUp
         Try
             If Button1.Enabled = True Then
                 If e.KeyCode = Keys.Delete Then
@@ -480,8 +480,8 @@ Partial Public Class Form1
 #End Region
 #End Region
 
-#Region "ListView2_MouseDown"
-    Private Sub ListView2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles YoyakuList.MouseDown
+#Region "YoyakuList_MouseDown"
+    Private Sub YoyakuList_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles YoyakuList.MouseDown
         If MouseButtons = MouseButtons.Right Then
             If YoyakuList.SelectedItems.Count = 0 Then
                 ContextMenuStrip3.Show(Cursor.Position.X, Cursor.Position.Y)

@@ -290,7 +290,7 @@ Partial Public Class Form1
     End Sub
 
     ' 修正項目をクリックする事により、項目をコピー
-    Private Sub ListView2_Click(sender As System.Object, e As System.EventArgs) Handles YoyakuList.Click
+    Private Sub YoyakuList_Click(sender As System.Object, e As System.EventArgs) Handles YoyakuList.Click
 
         Me.Text = Ver
 
@@ -312,7 +312,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ListView2_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles YoyakuList.SelectedIndexChanged
+    Private Sub YoyakuList_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles YoyakuList.SelectedIndexChanged
 
         If YoyakuList.SelectedItems.Count = 0 Then
             GroupBox1.Enabled = False

@@ -14,7 +14,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles DL_Button.Click
+    Private Sub DL_Button_Click(sender As Object, e As EventArgs) Handles DL_Button.Click
         If DL_Button.Text = "ダウンロード 中止" Then
             DL_Button.Text = "番組表 ダウンロード"
             WebBrowser1.Navigate("")
@@ -130,7 +130,7 @@ DL_go_ch:
         Hiraku_Go(Application.StartupPath + "\説明.htm")
     End Sub
 
-    Private Sub Oto_CheckedChanged(sender As Object, e As EventArgs) Handles Oto.Click
+    Private Sub Oto_Click(sender As Object, e As EventArgs) Handles Oto.Click
         If Oto.Checked = True Then Console.Beep(600, 80)
     End Sub
 
@@ -202,12 +202,12 @@ DL_go_ch:
         If CheckBox1.Checked = True Then IR_hantei += 1
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged_1(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
+    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
         IR_check()
         Yoyaku_Go()
     End Sub
 
-    Private Sub Button15_Click_1(sender As Object, e As EventArgs) Handles Button15.Click
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
         Dim p As New Process
         With p.StartInfo
             .FileName = "USB赤外線リモコンアドバンス用.exe"
@@ -269,7 +269,7 @@ DL_go_ch:
         strLine = ""
     End Sub
 
-    Private Sub form1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Form1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Hozon_Go()
         NotifyIcon1.Visible = False
         File.Delete(DefDir + "\iepg.tvpi")

@@ -12,7 +12,7 @@ Public Class Form3
 
     Dim Naka As Integer = 0
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '警告音
         System.Media.SystemSounds.Beep.Play()
@@ -491,7 +491,7 @@ Public Class Form3
         Me.Close()
     End Sub
 
-    Private Sub form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub Form3_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 
         If CanFlg Then
             If Form1.ListBox2.Items.Count = 10 Then

@@ -6,7 +6,7 @@ Public Class Form4
     Dim Pro2_Mae As Integer = 0
     Dim Pro2_Ato As Integer = 0
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '【主な動き】
         'コントロールの初期化
         'ビープ音
@@ -233,7 +233,7 @@ Public Class Form4
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         'CH1を削除して、CH2を設定して登録する
-        CanFlg = False 'form1_FormClosedで再登録させない
+        CanFlg = False 'Form4_FormClosedで再登録させない
 
         '前の番組[CH1]を予約から削除する
         For i As Integer = 0 To Form1.YoyakuList.Items.Count - 1 '内部データを修正
@@ -265,7 +265,7 @@ Public Class Form4
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
-        CanFlg = False 'form1_FormClosedで再登録させない
+        CanFlg = False 'Form4_FormClosedで再登録させない
         If Pro1_Mae > Pro2_Mae Then '長い方は前で重なっている時（CH2の前を分割）
             '新しい方のProを作る
             Dim Dori As DateTime = DateTime.Now '現在
@@ -391,7 +391,7 @@ Public Class Form4
         Me.Close()
     End Sub
 
-    Private Sub form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Form4_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If CanFlg = True Then
             If Form1.ListBox2.Items.Count = 10 Then
                 Dim YoyakuWrite1 As String = Form1.ListBox2.Items(0)

@@ -93,7 +93,7 @@ Public Class Form5
         If MouseButtons <> Windows.Forms.MouseButtons.Right Then Me.Close()
     End Sub
 
-    Private Sub form1_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Form5_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         Form1.Timer1.Stop()
         Form1.Timer1.Start()
     End Sub

@@ -165,7 +165,7 @@ Public Module App
         l.SelectedItems.Clear()
         l.Items(i).Selected = True
         Assert.Equal(1, l.SelectedItems.Count)
-        Run(f, If(l Is f.BangumiList, "ListView1_Click", "ListView2_Click"), l, EventArgs.Empty)
+        Run(f, If(l Is f.BangumiList, "BangumiList_Click", "YoyakuList_Click"), l, EventArgs.Empty)
     End Sub
 
     Public Function Log(name As String) As String

@@ -178,7 +178,7 @@ Public Class ReservationTests
             Assert.Equal("[LP]Ａ改", f.YoyakuList.Items(0).SubItems(8).Text)
 
             Pick(f, f.YoyakuList, 2)
-            Run(f, "ListView2_KeyUp", f.YoyakuList, New KeyEventArgs(Keys.Delete))
+            Run(f, "YoyakuList_KeyUp", f.YoyakuList, New KeyEventArgs(Keys.Delete))
             Assert.Equal(Row(2, Tomorrow(20).AddDays(7), 30, "[毎週]Ｂ"), Rows(f).Last())
 
             Pick(f, f.YoyakuList, 0)
