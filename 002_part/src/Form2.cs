@@ -1,5 +1,4 @@
 using System;
-using System.Collections.Generic;
 using System.Diagnostics;
 using System.Drawing;
 using System.IO;
@@ -12,12 +11,10 @@ namespace 録画テスト
     {
         public Form2()
         {
-            FormClosed += new FormClosedEventHandler(form1_FormClosed);
-            DragEnter += new DragEventHandler(me_DragEnter);
-            DragDrop += new DragEventHandler(me_DragDrop);
-            Load += new EventHandler(Form1_Load);
-            lock (__ENCList)
-                __ENCList.Add(new WeakReference(this));
+            FormClosed += new FormClosedEventHandler(Form2_FormClosed);
+            DragEnter += new DragEventHandler(Form2_DragEnter);
+            DragDrop += new DragEventHandler(Form2_DragDrop);
+            Load += new EventHandler(Form2_Load);
             ffmpeg_path = My.MyProject.Forms.Form1.TextBox1.Text;
             douga_path = My.MyProject.Forms.Form1.TextBox2.Text;
             load_hantei = false;
@@ -28,7 +25,7 @@ namespace 録画テスト
         private string douga_path;
         private bool load_hantei;
 
-        private void Form1_Load(object sender, EventArgs e)
+        private void Form2_Load(object sender, EventArgs e)
         {
             NumericUpDown13.Value = My.MyProject.Forms.Form1.NumericUpDown13.Value;
             NumericUpDown11.Value = My.MyProject.Forms.Form1.NumericUpDown11.Value;
@@ -109,10 +106,7 @@ namespace 録画テスト
 
         private void TrackBar1_Scroll(object sender, EventArgs e)
         {
-            if (!load_hantei)
-            {
-            }
-            else
+            if (load_hantei)
             {
                 if (RadioButton1.Checked)
                     NumericUpDown13.Value = new decimal(-0.30d + 0.01d * TrackBar1.Value);
@@ -152,7 +146,7 @@ namespace 録画テスト
                 ProgressBar1.Value = 0;
                 ProgressBar1.Visible = true;
                 mozi = "temp_" + brightness.ToString("0.00") + saturation.ToString("0.00") + contrast.ToString("0.00") + gamma.ToString("0.00") + "_" + Path.GetFileNameWithoutExtension(TextBox10.Text) + Path.GetExtension(TextBox10.Text);
-                for (byte i = 0, loopTo = hindo_su; i <= loopTo; i++)
+                for (byte i = 0; i <= hindo_su; i++)
                 {
                     ProgressBar1.Value = i;
                     if (RadioButton1.Checked)
@@ -197,10 +191,7 @@ namespace 録画テスト
             var mae = PictureBox2.BackgroundImage;
             PictureBox2.BackgroundImage = null;
             mae?.Dispose();
-            if (!File.Exists(TextBox10.Text))
-            {
-            }
-            else
+            if (File.Exists(TextBox10.Text))
             {
                 string hozon_mozi = douga_path + "temp_" + NumericUpDown13.Value.ToString("0.00") + NumericUpDown11.Value.ToString("0.00") + NumericUpDown12.Value.ToString("0.00") + NumericUpDown10.Value.ToString("0.00") + "_" + Path.GetFileNameWithoutExtension(TextBox10.Text) + Path.GetExtension(TextBox10.Text);
                 if (File.Exists(hozon_mozi))
@@ -220,7 +211,7 @@ namespace 録画テスト
             float contrast = Convert.ToSingle(NumericUpDown12.Value);
             float gamma = Convert.ToSingle(NumericUpDown10.Value);
             string hozon_mozi;
-            for (byte i = 0, loopTo = hindo_su; i <= loopTo; i++)
+            for (byte i = 0; i <= hindo_su; i++)
             {
                 if (RadioButton1.Checked)
                     brightness = (float)(-0.30d + 0.01d * i);
@@ -240,31 +231,21 @@ namespace 録画テスト
             Button1.Enabled = false;
         }
 
-        private void form1_FormClosed(object sender, FormClosedEventArgs e)
+        private void Form2_FormClosed(object sender, FormClosedEventArgs e)
         {
             gazou_kesu();
         }
 
         private void gazou_kesu()
         {
-            string gazo_path;
-            string[] gazou_path;
-            if (!File.Exists(TextBox10.Text) || !Directory.Exists(douga_path))
+            if (File.Exists(TextBox10.Text) && Directory.Exists(douga_path))
             {
-            }
-            else
-            {
-                gazou_path = Directory.GetFiles(douga_path, "temp_*_" + Path.GetFileNameWithoutExtension(TextBox10.Text) + Path.GetExtension(TextBox10.Text));
-                var loopTo = gazou_path.Length - 1;
-                for (int i = 0; i <= loopTo; i++)
-                {
-                    gazo_path = gazou_path[i];
-                    File.Delete(gazo_path);
-                }
+                foreach (string gazou_path in Directory.GetFiles(douga_path, "temp_*_" + Path.GetFileNameWithoutExtension(TextBox10.Text) + Path.GetExtension(TextBox10.Text)))
+                    File.Delete(gazou_path);
             }
         }
 
-        private void me_DragEnter(object sender, DragEventArgs e)
+        private void Form2_DragEnter(object sender, DragEventArgs e)
         {
             if (e.Data.GetDataPresent(DataFormats.FileDrop))
                 e.Effect = DragDropEffects.Copy;
@@ -274,7 +255,7 @@ namespace 録画テスト
             }
         }
 
-        private void me_DragDrop(object sender, DragEventArgs e)
+        private void Form2_DragDrop(object sender, DragEventArgs e)
         {
             try
             {
@@ -304,7 +285,5 @@ namespace 録画テスト
             My.MyProject.Forms.Form1.NumericUpDown12.Value = NumericUpDown12.Value;
             My.MyProject.Forms.Form1.NumericUpDown10.Value = NumericUpDown10.Value;
         }
-
-        private static List<WeakReference> __ENCList = new List<WeakReference>();
     }
 }

@@ -24,7 +24,7 @@ namespace 録画テスト.Tests
         static void Drop(Form2 f2, string file)
         {
             var data = new DataObject(DataFormats.FileDrop, new[] { file });
-            typeof(Form2).GetMethod("me_DragDrop", BindingFlags.NonPublic | BindingFlags.Instance)
+            typeof(Form2).GetMethod("Form2_DragDrop", BindingFlags.NonPublic | BindingFlags.Instance)
                 .Invoke(f2, new object[] { f2, new DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy) });
         }
 
