@@ -161,31 +161,31 @@ Partial Public Class Form1
 
     Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
         If YoyakuList.SelectedItems.Count = 0 Then Exit Sub
-        Dim tmpIterate As Integer = YoyakuList.SelectedItems(0).Index
-        YoyakuList.Items(tmpIterate).SubItems(8).Text = YoyakuList.Items(tmpIterate).SubItems(8).Text.Replace("[XP]", "")
-        YoyakuList.Items(tmpIterate).SubItems(8).Text = YoyakuList.Items(tmpIterate).SubItems(8).Text.Replace("[SP]", "")
-        YoyakuList.Items(tmpIterate).SubItems(8).Text = YoyakuList.Items(tmpIterate).SubItems(8).Text.Replace("[LP]", "")
-        YoyakuList.Items(tmpIterate).SubItems(8).Text = "[LP]" & YoyakuList.Items(tmpIterate).SubItems(8).Text
+        Dim YNo As Integer = YoyakuList.SelectedItems(0).Index
+        YoyakuList.Items(YNo).SubItems(8).Text = YoyakuList.Items(YNo).SubItems(8).Text.Replace("[XP]", "")
+        YoyakuList.Items(YNo).SubItems(8).Text = YoyakuList.Items(YNo).SubItems(8).Text.Replace("[SP]", "")
+        YoyakuList.Items(YNo).SubItems(8).Text = YoyakuList.Items(YNo).SubItems(8).Text.Replace("[LP]", "")
+        YoyakuList.Items(YNo).SubItems(8).Text = "[LP]" & YoyakuList.Items(YNo).SubItems(8).Text
         Hozon_Go()
     End Sub
 
     Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
         If YoyakuList.SelectedItems.Count = 0 Then Exit Sub
-        Dim tmpIterate As Integer = YoyakuList.SelectedItems(0).Index
-        YoyakuList.Items(tmpIterate).SubItems(8).Text = YoyakuList.Items(tmpIterate).SubItems(8).Text.Replace("[XP]", "")
-        YoyakuList.Items(tmpIterate).SubItems(8).Text = YoyakuList.Items(tmpIterate).SubItems(8).Text.Replace("[SP]", "")
-        YoyakuList.Items(tmpIterate).SubItems(8).Text = YoyakuList.Items(tmpIterate).SubItems(8).Text.Replace("[LP]", "")
-        YoyakuList.Items(tmpIterate).SubItems(8).Text = "[SP]" & YoyakuList.Items(tmpIterate).SubItems(8).Text
+        Dim YNo As Integer = YoyakuList.SelectedItems(0).Index
+        YoyakuList.Items(YNo).SubItems(8).Text = YoyakuList.Items(YNo).SubItems(8).Text.Replace("[XP]", "")
+        YoyakuList.Items(YNo).SubItems(8).Text = YoyakuList.Items(YNo).SubItems(8).Text.Replace("[SP]", "")
+        YoyakuList.Items(YNo).SubItems(8).Text = YoyakuList.Items(YNo).SubItems(8).Text.Replace("[LP]", "")
+        YoyakuList.Items(YNo).SubItems(8).Text = "[SP]" & YoyakuList.Items(YNo).SubItems(8).Text
         Hozon_Go()
     End Sub
 
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         If YoyakuList.SelectedItems.Count = 0 Then Exit Sub
-        Dim tmpIterate As Integer = YoyakuList.SelectedItems(0).Index
-        YoyakuList.Items(tmpIterate).SubItems(8).Text = YoyakuList.Items(tmpIterate).SubItems(8).Text.Replace("[XP]", "")
-        YoyakuList.Items(tmpIterate).SubItems(8).Text = YoyakuList.Items(tmpIterate).SubItems(8).Text.Replace("[SP]", "")
-        YoyakuList.Items(tmpIterate).SubItems(8).Text = YoyakuList.Items(tmpIterate).SubItems(8).Text.Replace("[LP]", "")
-        YoyakuList.Items(tmpIterate).SubItems(8).Text = "[XP]" & YoyakuList.Items(tmpIterate).SubItems(8).Text
+        Dim YNo As Integer = YoyakuList.SelectedItems(0).Index
+        YoyakuList.Items(YNo).SubItems(8).Text = YoyakuList.Items(YNo).SubItems(8).Text.Replace("[XP]", "")
+        YoyakuList.Items(YNo).SubItems(8).Text = YoyakuList.Items(YNo).SubItems(8).Text.Replace("[SP]", "")
+        YoyakuList.Items(YNo).SubItems(8).Text = YoyakuList.Items(YNo).SubItems(8).Text.Replace("[LP]", "")
+        YoyakuList.Items(YNo).SubItems(8).Text = "[XP]" & YoyakuList.Items(YNo).SubItems(8).Text
         Hozon_Go()
     End Sub
 
